@@ -8,7 +8,7 @@ Public Class frmAdvancedVideoOptions
 
         '' ensuring we have the right settings for Update To MainForm
 
-        'Video Options will be: -s 640x480 -aspect 3:4 -refs 5 -bf 23 -deinterlace
+        'Video Options will be: -s 640x480 -aspect 3:4 -refs 5 -bf 23 -vf yadif
 
         'setting max B-Frames
         If (Not (cmbMaximumBFrames.Text.Contains("Auto"))) Then
@@ -36,7 +36,7 @@ Public Class frmAdvancedVideoOptions
         'sets the value for deinterlace       
         If (chkDeInterlace.Checked = True) Then
             
-            frmMain.deinterlaceVideo = " -deinterlace" 'keep the spaces here 
+            frmMain.deinterlaceVideo = " -vf yadif" 'keep the spaces here 
             'Else after removing deinterlacing if later added will not work again
         Else
             frmMain.deinterlaceVideo = ""

@@ -69,9 +69,8 @@ Public Class frmMain
     Public twoPassEncoding As Boolean
 
     ''' <summary>
-    ''' Runs from Process.Exited on whatever thread raises it, not the UI thread. It writes to
-    ''' controls only because tsBtnStartEncode_Click turns off the cross-thread check. Both outcomes
-    ''' end here.
+    ''' Runs from Process.Exited on the form's thread, through the process's SynchronizingObject.
+    ''' Both outcomes end here.
     ''' </summary>
     Sub encodeExitEvent(ByVal sender As Object, ByVal e As EventArgs)
 
@@ -110,6 +109,7 @@ Public Class frmMain
     ''' </summary>
     Sub startTheEncoding_PreEncodingTasks()
         tssLblStatus.Text = "Status: Processing Request..."
+        encodeSourceFilename = txtSourceVideoPath.Text
 
         'Selects the threads to use...
         If tsCmbThreads.SelectedIndex <= 0 Then
@@ -197,6 +197,7 @@ Public Class frmMain
                                 'User canceled from opening from the file dialog, exiting here...
                                 tsBtnCancelEncode.Enabled = False
                                 tsBtnStartEncode.Enabled = True
+                                encodingStillRunning = False
                                 Exit Sub
                             End If
                         End With
@@ -205,6 +206,7 @@ Public Class frmMain
                         'User canceled from NOT opening the file dialog, exiting here...
                         tsBtnCancelEncode.Enabled = False
                         tsBtnStartEncode.Enabled = True
+                        encodingStillRunning = False
                         Exit Sub
 
                     End If
@@ -266,6 +268,10 @@ Public Class frmMain
         If encodeCommandToExecute <> Nothing Then
             encodeThread = New Thread(AddressOf startTheEncoding_Main)
             encodeThread.Start()
+        Else
+            tssLblStatus.Text = "Status: idle"
+            tsBtnStartEncode.Enabled = True
+            encodingStillRunning = False
         End If
 
     End Sub
@@ -286,6 +292,7 @@ Public Class frmMain
 
             'Add an event for when the process is closed (either is ended before it's done, or when finished.
             AddHandler ffmpegProcess.Exited, AddressOf encodeExitEvent
+            ffmpegProcess.SynchronizingObject = Me
 
             ffmpegProcess.StartInfo.FileName = ffmpegPath
             ffmpegProcess.StartInfo.Arguments = encodeCommandToExecute
@@ -303,110 +310,115 @@ Public Class frmMain
             Application.DoEvents()
             ffmpegProcess.Start()
 
-            tssLblStatus.Text = "Status: Encoding..."
+            Me.Invoke(Sub() tssLblStatus.Text = "Status: Encoding...")
             'handle the ffmpeg.exe process (errors come inside ffmpeg.standarderror ,not...
             Dim st As StreamReader = ffmpegProcess.StandardError()
             Do
                 Application.DoEvents()
                 'Read the ffmpeg output
                 Dim line As String = st.ReadLine()
-                txtFFMpegOutput.AppendText(line + vbNewLine)
-                'Write it into the text box.
+                ' The controls belong to the form's thread, so each line is handled there.
+                Me.Invoke(Sub()
+                    txtFFMpegOutput.AppendText(line + vbNewLine)
+                    'Write it into the text box.
 
-                'Check to see what ffmpeg output is...
-                If LTrim(line).StartsWith("Duration:") Then
-                    ' Cancel is enabled only once the input's Duration line appears, that is after
-                    ' the encoder has opened the source.
-                    tsBtnCancelEncode.Enabled = True
-                    Dim begining As Integer = line.IndexOf(",")
-                    Dim length As String
-                    ' Offset 12 skips two leading spaces plus "Duration: ", so from "  Duration:
-                    ' 01:02:03.45, start: 0.000" the slice up to the first comma is "01:02:03.45".
-                    length = line.Substring(12, begining - 12)
-                    Dim lengthHour, lengthMinute, lengthSecond As String
-                    ' Fixed positions 0, 3 and 6 need zero-padded HH:MM:SS. For "01:02:03.45" this
-                    ' gives 1 h, 2 min and 3 s, the fraction is dropped, and encodeDuration
-                    ' becomes 3723.
-                    lengthHour = Val(length.Substring(0, 2))
-                    lengthMinute = Val(length.Substring(3, 2))
-                    lengthSecond = Val(length.Substring(6, 2))
-                    Dim lengthTime As New TimeSpan(lengthHour, lengthMinute, lengthSecond)
-                    tssLblInternalLength.Text = "Length: " & lengthTime.ToString
+                    'Check to see what ffmpeg output is...
+                    If LTrim(line).StartsWith("Duration:") Then
+                        ' Cancel is enabled only once the input's Duration line appears, that is after
+                        ' the encoder has opened the source.
+                        tsBtnCancelEncode.Enabled = True
+                        Dim begining As Integer = line.IndexOf(",")
+                        Dim length As String
+                        ' Offset 12 skips two leading spaces plus "Duration: ", so from "  Duration:
+                        ' 01:02:03.45, start: 0.000" the slice up to the first comma is "01:02:03.45".
+                        length = line.Substring(12, begining - 12)
+                        Dim lengthHour, lengthMinute, lengthSecond As String
+                        ' Fixed positions 0, 3 and 6 need zero-padded HH:MM:SS. For "01:02:03.45" this
+                        ' gives 1 h, 2 min and 3 s, the fraction is dropped, and encodeDuration
+                        ' becomes 3723.
+                        lengthHour = Val(length.Substring(0, 2))
+                        lengthMinute = Val(length.Substring(3, 2))
+                        lengthSecond = Val(length.Substring(6, 2))
+                        Dim lengthTime As New TimeSpan(lengthHour, lengthMinute, lengthSecond)
+                        tssLblInternalLength.Text = "Length: " & lengthTime.ToString
 
-                    encodeDuration = CType(lengthTime.TotalSeconds, Int32)
-                    ' encodeDuration is in whole seconds and doubles as the bar's Maximum, so
-                    ' position and bar share one unit.
-                    tsPBEncode.Maximum = encodeDuration
-                    tssLblInternalPosition.Text = "Position: ..."
+                        encodeDuration = CType(lengthTime.TotalSeconds, Int32)
+                        ' encodeDuration is in whole seconds and doubles as the bar's Maximum, so
+                        ' position and bar share one unit.
+                        tsPBEncode.Maximum = encodeDuration
+                        tssLblInternalPosition.Text = "Position: ..."
 
 
-                ElseIf line.Contains("time=") Then
+                    ElseIf line.Contains("time=") Then
 
-                    Dim timeString As Integer = line.IndexOf("time=")
-                    Dim bitRateString As Integer = line.IndexOf("bitrate=", timeString)
+                        Dim timeString As Integer = line.IndexOf("time=")
+                        Dim bitRateString As Integer = line.IndexOf("bitrate=", timeString)
 
-                    ' Val reads the text between "time=" and "bitrate=" and stops at the first
-                    ' non-numeric character, so the field must be plain seconds: "time=12.50
-                    ' bitrate=" gives 12.5, and the Int32 conversion rounds half to even, giving
-                    ' 12. A clock form such as "00:00:12.50" reads as 0. With no later "bitrate="
-                    ' the length goes negative, and the throw ends the read loop through the Catch
-                    ' below.
-                    encodeProgressValue = CType(Val(line.Substring(timeString + 5, bitRateString - timeString - 5)), Int32)
+                        ' The text between "time=" and "bitrate=" is either plain seconds, "time=12.50
+                        ' bitrate=" giving 12.5, or the clock form "time=00:01:05.50 bitrate=" giving
+                        ' 65.5. The Int32 conversion rounds half to even, giving 12 and 66. With no
+                        ' later "bitrate=" the length goes negative, and the throw ends the read loop
+                        ' through the Catch below.
+                        Dim timeText As String = Trim(line.Substring(timeString + 5, bitRateString - timeString - 5))
+                        encodeProgressValue = CType(If(timeText.Contains(":"), TimeSpan.Parse(timeText).TotalSeconds, Val(timeText)), Int32)
 
-                    ' Computed from the unclamped value, so 60 of 120 s shows 50%, and a position
-                    ' past the duration shows more than 100%.
-                    lblEncodeProgress.Text = "Progress: " & CStr(Int(encodeProgressValue / encodeDuration * 100)) & "%"
+                        ' Computed from the unclamped value, so 60 of 120 s shows 50%, and a position
+                        ' past the duration shows more than 100%.
+                        lblEncodeProgress.Text = "Progress: " & CStr(Int(encodeProgressValue / encodeDuration * 100)) & "%"
 
-                    'This makes sure that that encodeProgressVal doesn't go past the Max, can sometimes throw a error. Prevents that...
-                    If (encodeProgressValue > encodeDuration) Then
-                        encodeProgressValue = encodeDuration
+                        'This makes sure that that encodeProgressVal doesn't go past the Max, can sometimes throw a error. Prevents that...
+                        If (encodeProgressValue > encodeDuration) Then
+                            encodeProgressValue = encodeDuration
+                        End If
+
+                        ' The clamp above keeps Value at or under encodeDuration, which equals Maximum
+                        ' once the Duration line has been read. ProgressBar.Value throws outside
+                        ' Minimum..Maximum.
+                        tsPBEncode.Value = encodeProgressValue
+
+
+                        Dim encodePositionTimeSpan As TimeSpan = TimeSpan.FromSeconds(encodeProgressValue)
+
+                        tssLblInternalPosition.Text = "Position: " & encodePositionTimeSpan.ToString
+
+                        Application.DoEvents()
                     End If
 
-                    ' The clamp above keeps Value at or under encodeDuration, which equals Maximum
-                    ' once the Duration line has been read. ProgressBar.Value throws outside
-                    ' Minimum..Maximum.
-                    tsPBEncode.Value = encodeProgressValue
+                    'The timespan for elapsed time...
+                    Dim timeEndTime As TimeSpan = TimeSpan.FromMilliseconds(Environment.TickCount - tmpStart)
 
+                    'here if I divide time / step for a single step time and the multiply it with total steps I have left you will have 
+                    'total time left in seconds.
+                    If encodeDuration >= 1 AndAlso encodeProgressValue >= 1 Then
 
-                    Dim encodePositionTimeSpan As TimeSpan = TimeSpan.FromSeconds(encodeProgressValue)
+                        ' Seconds spent per second of media, times the seconds still to go. 30 s
+                        ' elapsed at position 60 of 300 gives 0.5 × 240 = 120 s left. The guard above
+                        ' keeps this away from dividing by zero, and the clamped bar value is used,
+                        ' not encodeProgressValue.
+                        timeLeftAverage = timeEndTime.TotalSeconds / tsPBEncode.Value
+                        timeLeft = TimeSpan.FromSeconds(timeLeftAverage * (tsPBEncode.Maximum - tsPBEncode.Value))
 
-                    tssLblInternalPosition.Text = "Position: " & encodePositionTimeSpan.ToString
+                        lblEncodeElapsedTime.Text = "Time: " & String.Format("{0:00}:{1:00}:{2:00}", timeEndTime.TotalHours, timeEndTime.Minutes, timeEndTime.Seconds)
+                        lblEncodeTimeRemaining.Text = "Time Left: " & String.Format("{0:00}:{1:00}:{2:00}", timeLeft.TotalHours, timeLeft.Minutes, timeLeft.Seconds)
 
-                    Application.DoEvents()
-                End If
+                    End If
 
-                'The timespan for elapsed time...
-                Dim timeEndTime As TimeSpan = TimeSpan.FromMilliseconds(Environment.TickCount - tmpStart)
-
-                'here if I divide time / step for a single step time and the multiply it with total steps I have left you will have 
-                'total time left in seconds.
-                If encodeDuration >= 1 AndAlso encodeProgressValue >= 1 Then
-
-                    ' Seconds spent per second of media, times the seconds still to go. 30 s
-                    ' elapsed at position 60 of 300 gives 0.5 × 240 = 120 s left. The guard above
-                    ' keeps this away from dividing by zero, and the clamped bar value is used,
-                    ' not encodeProgressValue.
-                    timeLeftAverage = timeEndTime.TotalSeconds / tsPBEncode.Value
-                    timeLeft = TimeSpan.FromSeconds(timeLeftAverage * (tsPBEncode.Maximum - tsPBEncode.Value))
-
-                    lblEncodeElapsedTime.Text = "Time: " & String.Format("{0:00}:{1:00}:{2:00}", timeEndTime.TotalHours, timeEndTime.Minutes, timeEndTime.Seconds)
-                    lblEncodeTimeRemaining.Text = "Time Left: " & String.Format("{0:00}:{1:00}:{2:00}", timeLeft.TotalHours, timeLeft.Minutes, timeLeft.Seconds)
-
-                End If
-
-                If line.Contains("Lsize") Then
-                    encodingWasCanceled = False
-                End If
+                    If line.Contains("Lsize") Then
+                        encodingWasCanceled = False
+                    End If
+                End Sub)
 
             Loop Until st.EndOfStream = True
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message, "  Encoding_Main", MessageBoxButtons.OK)
+            Me.Invoke(Sub() MessageBox.Show(ex.Message, "  Encoding_Main", MessageBoxButtons.OK))
 
         Finally
-            tsBtnStartEncode.Enabled = True
-            tsBtnCancelEncode.Enabled = False
-            encodingWasCanceled = True
+            Me.Invoke(Sub()
+                tsBtnStartEncode.Enabled = True
+                tsBtnCancelEncode.Enabled = False
+                encodingWasCanceled = True
+            End Sub)
 
         End Try
     End Sub
@@ -551,9 +563,6 @@ Public Class frmMain
     Private Sub tsBtnStartEncode_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsBtnStartEncode.Click
         'Enable cross thread calls...
         Try
-            ' This is a Shared setting, so it turns off the check for every control for the rest
-            ' of the process. It must be in place before the worker thread and the Exited handler
-            ' touch the form.
             CheckForIllegalCrossThreadCalls = False
             encodingWasCanceled = False
 
@@ -583,6 +592,7 @@ Public Class frmMain
                         'Make sure user clicked OK.
                         If .ShowDialog = Windows.Forms.DialogResult.OK Then
                             ffmpegPath = ffmpegOFD.FileName
+                            My.Settings.ffMPegLocation = ffmpegOFD.FileName
                         Else
                             'User canceled from opening from the file dialog, exiting here...
                             Exit Sub
