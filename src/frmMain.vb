@@ -742,7 +742,7 @@ Public Class frmMain
 
             With sourceVideoOFD
                 .Title = "Select the Source Video to re-encode."
-                .Filter = "Supported Video Files (*.avi,*.dv,*.flv,*.mov,*.mp3,*.m4a,*.m4v,*.mp4,*.mpeg*.mpg,*.vob,*.wav,*.wmv)|*.avi;*.dv;*.flv;*.mov;*.mp3;*.m4a;m4v;*.mp4;*.mpeg;*.mpg;*.vob;*.wav;*.wmv|All Files (*.*)|*.*"
+                .Filter = "Supported Video Files (*.avi,*.dv,*.flv,*.mov,*.mp3,*.m4a,*.m4v,*.mp4,*.mpeg*.mpg,*.vob,*.wav,*.wmv)|*.avi;*.dv;*.flv;*.mov;*.mp3;*.m4a;*.m4v;*.mp4;*.mpeg;*.mpg;*.vob;*.wav;*.wmv|All Files (*.*)|*.*"
 
                 Dim tempFilePath As String = System.IO.Path.GetFileName(txtSourceVideoPath.Text)
 

@@ -2,13 +2,6 @@ Imports System.IO
 
 Public Class EncodeTests
 
-    Private Shared Sub Encode(main As frmMain, format As String, destination As String)
-        main.cmbSelectExtension.SelectedItem = format
-        main.txtDestinationVideoPath.Text = destination
-        main.tsBtnStartEncode.PerformClick()
-        WaitForEncode(main)
-    End Sub
-
     <Fact>
     Public Sub EveryFormatBecomesItsFile()
         Dim folder = NewFolder()

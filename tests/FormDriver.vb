@@ -32,9 +32,9 @@ Module FormDriver
 
     ''' <summary>
     ''' Answers the next dialog that shows a button with this text: types the text given into its
-    ''' file name box or folder tree first, then clicks the button.
+    ''' file name box or folder tree first, lets the test look at the dialog, then clicks it.
     ''' </summary>
-    Sub Answer(buttonText As String, Optional typed As String = Nothing)
+    Sub Answer(buttonText As String, Optional typed As String = Nothing, Optional look As Action(Of Form) = Nothing)
         Dim timer As New Windows.Forms.Timer With {.Interval = 100}
         AddHandler timer.Tick,
             Sub()
@@ -46,8 +46,9 @@ Module FormDriver
                     For Each box As Control In dialog.Controls
                         If typed Is Nothing Then Exit For
                         If TypeOf box Is ComboBox AndAlso CType(box, ComboBox).DropDownStyle = ComboBoxStyle.DropDown Then box.Text = typed
-                        If box.GetType().Name = "FolderBrowserTreeView" Then box.GetType().GetProperty("SelectedPath", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(box, typed)
+                        If TypeOf box Is TreeView Then CType(box, TreeView).SelectedNode = FolderNode(CType(box, TreeView).Nodes, typed)
                     Next
+                    If look IsNot Nothing Then look(dialog)
                     LastCaption = dialog.Text
                     LastMessage = CStr(Field(dialog, "msgbox_text"))
                     button.PerformClick()
@@ -57,6 +58,20 @@ Module FormDriver
         pendingAnswers.Add(timer)
         timer.Start()
     End Sub
+
+''' <summary>Opens the folder tree down to the folder, as a user would, and returns its node.</summary>
+    Private Function FolderNode(nodes As TreeNodeCollection, folder As String) As TreeNode
+        For Each node As TreeNode In nodes
+            Dim nodePath = CStr(node.GetType().GetProperty("RealPath").GetValue(node))
+            If nodePath = folder Then Return node
+            If node.Level = 0 OrElse nodePath = "MyComputer://" OrElse folder.StartsWith(nodePath.TrimEnd("/"c) & "/") Then
+                node.Expand()
+                Dim found = FolderNode(node.Nodes, folder)
+                If found IsNot Nothing Then Return found
+            End If
+        Next
+        Return Nothing
+    End Function
 
     Sub Pump(milliseconds As Integer)
         Dim until = DateTime.Now.AddMilliseconds(milliseconds)
@@ -75,6 +90,14 @@ Module FormDriver
         Return condition()
     End Function
 
+    ''' <summary>Encodes the source in the source box to the destination in the format given.</summary>
+    Sub Encode(main As frmMain, format As String, destination As String)
+        main.cmbSelectExtension.SelectedItem = format
+        main.txtDestinationVideoPath.Text = destination
+        main.tsBtnStartEncode.PerformClick()
+        WaitForEncode(main)
+    End Sub
+
     ''' <summary>Pumps until the encode's worker has ended and the status tells how it ended.</summary>
     Sub WaitForEncode(main As frmMain)
         PumpUntil(Function()
@@ -89,10 +112,13 @@ Module FormDriver
         Return If(info Is Nothing, Nothing, info.GetValue(target))
     End Function
 
-    ''' <summary>Raises an event the way its control does, through its protected On... method.</summary>
-    Sub Raise(target As Object, onMethod As String, args As EventArgs)
-        target.GetType().GetMethod(onMethod, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(target, {args})
-    End Sub
+    ''' <summary>
+    ''' Calls a control's protected method, such as the On... method that raises an event as a
+    ''' user's mouse or key would.
+    ''' </summary>
+    Function CallProtected(target As Object, name As String, ParamArray args() As Object) As Object
+        Return target.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, args)
+    End Function
 
     ''' <summary>Drops unanswered dialogs' answers and closes every open form.</summary>
     Sub CloseAll()
