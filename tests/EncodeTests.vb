@@ -48,11 +48,7 @@ Public Class EncodeTests
     <Fact>
     Public Sub CancelStopsARunningEncode()
         Try
-            Dim main = StartMain(source:=Clip(120))
-            main.cmbSelectExtension.SelectedItem = ".mpg - dvd_hq"
-            main.txtDestinationVideoPath.Text = Path.Combine(NewFolder(), "long")
-            main.tsBtnStartEncode.PerformClick()
-            Assert.True(PumpUntil(Function() main.tsBtnCancelEncode.Enabled))
+            Dim main = StartLongEncode()
             main.tsBtnCancelEncode.PerformClick()
             Assert.True(PumpUntil(Function() main.tssLblStatus.Text = "Status: Encoding Canceled!"))
             WaitForEncode(main)

@@ -98,6 +98,16 @@ Module FormDriver
         WaitForEncode(main)
     End Sub
 
+    ''' <summary>Starts the main form encoding a two-minute clip, and waits until Cancel is usable.</summary>
+    Function StartLongEncode() As frmMain
+        Dim main = StartMain(source:=Clip(120))
+        main.cmbSelectExtension.SelectedItem = ".mpg - dvd_hq"
+        main.txtDestinationVideoPath.Text = Path.Combine(NewFolder(), "long")
+        main.tsBtnStartEncode.PerformClick()
+        Assert.True(PumpUntil(Function() main.tsBtnCancelEncode.Enabled))
+        Return main
+    End Function
+
     ''' <summary>Pumps until the encode's worker has ended and the status tells how it ended.</summary>
     Sub WaitForEncode(main As frmMain)
         PumpUntil(Function()

@@ -1,5 +1,3 @@
-Imports System.IO
-
 Public Class WindowTests
 
     <Fact>
@@ -35,11 +33,7 @@ Public Class WindowTests
     <Fact>
     Public Sub ClosingAsksDuringAnEncodeAndEscapeClosesAndSavesThePaths()
         Try
-            Dim main = StartMain(source:=Clip(120))
-            main.cmbSelectExtension.SelectedItem = ".mpg - dvd_hq"
-            main.txtDestinationVideoPath.Text = Path.Combine(NewFolder(), "long")
-            main.tsBtnStartEncode.PerformClick()
-            Assert.True(PumpUntil(Function() main.tsBtnCancelEncode.Enabled))
+            Dim main = StartLongEncode()
             Answer("No")
             main.Close()
             Assert.Equal("  May still be Encoding...", LastCaption)
