@@ -26,12 +26,12 @@ Public Class EncodeTests
         Try
             Dim main = StartMain()
             main.txtSourceVideoPath.Text = Clip(3)
-            Global.csEasyEncoder2011.My.MySettings.Default.ffMPegLocation = "/missing/ffmpeg.exe"
+            Settings.ffMPegLocation = "/missing/ffmpeg.exe"
             Answer("Yes")
             Answer("Open", "/usr/bin/ffmpeg")
             Encode(main, ".avi", Path.Combine(folder, "clip"))
 
-            Assert.Equal("/usr/bin/ffmpeg", Global.csEasyEncoder2011.My.MySettings.Default.ffMPegLocation)
+            Assert.Equal("/usr/bin/ffmpeg", Settings.ffMPegLocation)
             Assert.Equal("Status: Finished!/Ended!", main.tssLblStatus.Text)
             Assert.Equal("Length: 00:00:03", main.tssLblInternalLength.Text)
             Assert.Equal("Position: 00:00:03", main.tssLblInternalPosition.Text)
@@ -93,7 +93,7 @@ Public Class EncodeTests
             nothingStarted(oldOutput)
             Assert.Equal("Status: idle", main.tssLblStatus.Text)
 
-            Global.csEasyEncoder2011.My.MySettings.Default.x264PresetLocation = "/missing/libx264-hq.ffpreset"
+            Settings.x264PresetLocation = "/missing/libx264-hq.ffpreset"
             main.cmbSelectExtension.SelectedItem = ".mp4 - h.264_hq"
             Answer("No")
             main.tsBtnStartEncode.PerformClick()

@@ -15,9 +15,16 @@ Module FormDriver
 
     Private ReadOnly pendingAnswers As New List(Of Windows.Forms.Timer)
 
+    ''' <summary>The program's saved settings (My.Settings).</summary>
+    ReadOnly Property Settings As Global.csEasyEncoder2011.My.MySettings
+        Get
+            Return Global.csEasyEncoder2011.My.MySettings.Default
+        End Get
+    End Property
+
     ''' <summary>Sets the saved settings, then shows the program's main form (its default instance).</summary>
     Function StartMain(Optional firstRun As Boolean = False, Optional source As String = "", Optional destination As String = "") As frmMain
-        With Global.csEasyEncoder2011.My.MySettings.Default
+        With Settings
             .ffMPegLocation = "/usr/bin/ffmpeg"
             .x264PresetLocation = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "libx264-hq.ffpreset")
             .isProgramsFirstRun = firstRun
@@ -59,7 +66,7 @@ Module FormDriver
         timer.Start()
     End Sub
 
-''' <summary>Opens the folder tree down to the folder, as a user would, and returns its node.</summary>
+    ''' <summary>Opens the folder tree down to the folder, as a user would, and returns its node.</summary>
     Private Function FolderNode(nodes As TreeNodeCollection, folder As String) As TreeNode
         For Each node As TreeNode In nodes
             Dim nodePath = CStr(node.GetType().GetProperty("RealPath").GetValue(node))

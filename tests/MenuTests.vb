@@ -2,12 +2,6 @@ Imports System.IO
 
 Public Class MenuTests
 
-    Private Shared ReadOnly Property Settings As Global.csEasyEncoder2011.My.MySettings
-        Get
-            Return Global.csEasyEncoder2011.My.MySettings.Default
-        End Get
-    End Property
-
     <Fact>
     Public Sub AdvancedVideoOptionsReachTheEncodeAndComeBack()
         Dim folder = NewFolder()

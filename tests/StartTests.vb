@@ -6,7 +6,7 @@ Public Class StartTests
             Answer("OK")
             StartMain(firstRun:=True)
             Assert.Equal("  First Run Help Message...", LastCaption)
-            Assert.False(Global.csEasyEncoder2011.My.MySettings.Default.isProgramsFirstRun)
+            Assert.False(Settings.isProgramsFirstRun)
             CloseAll()
 
             Dim main = StartMain(source:="/videos/holiday.mov", destination:="/videos/holiday_Encoded")

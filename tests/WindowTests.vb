@@ -45,8 +45,8 @@ Public Class WindowTests
             main.txtDestinationVideoPath.Text = "/videos/holiday_Encoded"
             CallProtected(main, "ProcessDialogKey", Keys.Escape)
             Assert.True(main.IsDisposed)
-            Assert.Equal("/videos/holiday.mov", Global.csEasyEncoder2011.My.MySettings.Default.lastPathSource)
-            Assert.Equal("/videos/holiday_Encoded", Global.csEasyEncoder2011.My.MySettings.Default.lastPathDestination)
+            Assert.Equal("/videos/holiday.mov", Settings.lastPathSource)
+            Assert.Equal("/videos/holiday_Encoded", Settings.lastPathDestination)
         Finally
             CloseAll()
         End Try
