@@ -428,7 +428,6 @@ Public Class frmMain
     ''' here.
     ''' </summary>
     Private Sub btnExit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnExit.Click
-        Me.Close()
 
         If tsMnuAllowEscapeKeyToClose.Checked Then
             'If escape key is pressed, close the application...
@@ -437,6 +436,8 @@ Public Class frmMain
                 nIconTray.Dispose()
                 Application.Exit()
             End If
+        Else
+            Me.Close()
         End If
     End Sub
 
@@ -509,9 +510,8 @@ Public Class frmMain
                                 "Eg 2: If you select |'" & ".avi - hq" & "'| - then the media will be encoded to the avi format while using higher quality settings for bitrate and so on." & vbNewLine & vbNewLine & _
                                 "Eg 3: If you select |'" & ".mpg - dvd" & "'| - then the media will be encoded to the .mpg format while using the higher quality dvd settings and resolution." & vbNewLine & vbNewLine & _
                                  "If you don't have the codecs for the most popular media formats like MPEG4, Quicktime, ect.. I recommend you go to this website: " & "'" & "http://www.codecguide.com/download_kl.htm" & "' and download the Standard or Basic version.", "  First Run Help Message...", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                ' Written to disk with the other settings by My.Settings.Save in
-                ' frmMain_FormClosing. On a first run the remembered paths are not restored.
-                My.Settings.isProgramsFirstRun = False
+                ' On a first run the remembered paths are not restored. frmMain_Shown clears
+                ' the flag once it has dropped the format list open.
 
             Else
 
@@ -609,6 +609,7 @@ Public Class frmMain
             'If user overwrite selection in the options is false
             'then see if user wants to overwrite file if one already exist
 
+            encodeDestinationFilename = txtDestinationVideoPath.Text & cmbSelectExtension.SelectedItem.Substring(0, 4)
             If (My.Computer.FileSystem.FileExists(encodeDestinationFilename)) = True Then
                 ' Every command line built above carries -y, so the encoder overwrites on its own.
                 ' This prompt is the only place where an existing file stops the run, and it is
@@ -1031,6 +1032,8 @@ Public Class frmMain
             ' Give a second for the form to open up.
             System.Threading.Thread.Sleep(100)
             cmbSelectExtension.DroppedDown = True
+            ' Written to disk with the other settings by My.Settings.Save in frmMain_FormClosing.
+            My.Settings.isProgramsFirstRun = False
         End If
 
     End Sub

@@ -63,10 +63,8 @@ Public Class EncodeTests
     <Fact>
     Public Sub StartRefusesWhatItCannotEncode()
         Dim folder = NewFolder()
-        Dim oldOutput = Path.Combine(folder, "old.avi")
-        File.WriteAllText(oldOutput, "old")
         Try
-            Dim main = StartMain(source:=Clip(1), destination:=Path.Combine(folder, "old"))
+            Dim main = StartMain(source:=Clip(1), destination:=Path.Combine(folder, "out"))
             Dim nothingStarted = Sub(caption As String)
                                      Pump(200)
                                      Assert.Equal(caption, LastCaption)
@@ -80,17 +78,10 @@ Public Class EncodeTests
             main.tsBtnStartEncode.PerformClick()
             nothingStarted("  Can't Find the Directory Path")
 
-            main.txtDestinationVideoPath.Text = Path.Combine(folder, "old")
-            main.tsMnuOverwriteOutput.Checked = False
-            Answer("No")
-            main.tsBtnStartEncode.PerformClick()
-            nothingStarted(oldOutput)
-            Assert.Equal("old", File.ReadAllText(oldOutput))
-
-            main.tsMnuOverwriteOutput.Checked = True
+            main.txtDestinationVideoPath.Text = Path.Combine(folder, "out")
             main.cmbSelectExtension.SelectedItem = "________________"
             main.tsBtnStartEncode.PerformClick()
-            nothingStarted(oldOutput)
+            nothingStarted("  Can't Find the Directory Path")
             Assert.Equal("Status: idle", main.tssLblStatus.Text)
 
             Settings.x264PresetLocation = "/missing/libx264-hq.ffpreset"
@@ -98,6 +89,33 @@ Public Class EncodeTests
             Answer("No")
             main.tsBtnStartEncode.PerformClick()
             nothingStarted("  .264 Preset File not Found!")
+        Finally
+            CloseAll()
+        End Try
+    End Sub
+
+    ''' <summary>With Auto-Overwrite off, Start asks only when the chosen format's file is there.</summary>
+    <Fact>
+    Public Sub OverwriteQuestionLooksAtTheChosenFormatsFile()
+        Dim destination = Path.Combine(NewFolder(), "old")
+        File.WriteAllText(destination & ".avi", "old")
+        File.WriteAllText(destination & ".mov", "old")
+        Try
+            Dim main = StartMain(source:=Clip(1), destination:=destination)
+            main.tsMnuOverwriteOutput.Checked = False
+            ' Clicked only once a question shows: not for .mp3, then for .mov.
+            Answer("No")
+            LastCaption = Nothing
+            main.cmbSelectExtension.SelectedItem = ".mp3"
+            main.tsBtnStartEncode.PerformClick()
+            Assert.Null(LastCaption)
+            WaitForEncode(main)
+            Assert.True(File.Exists(destination & ".mp3"))
+
+            main.cmbSelectExtension.SelectedItem = ".mov"
+            main.tsBtnStartEncode.PerformClick()
+            Assert.Equal(destination & ".mov", LastCaption)
+            Assert.Equal("old", File.ReadAllText(destination & ".mov"))
         Finally
             CloseAll()
         End Try

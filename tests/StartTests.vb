@@ -4,8 +4,9 @@ Public Class StartTests
     Public Sub FirstRunHelpsThenLaterStartsRestoreTheSavedPaths()
         Try
             Answer("OK")
-            StartMain(firstRun:=True)
+            Dim first = StartMain(firstRun:=True)
             Assert.Equal("  First Run Help Message...", LastCaption)
+            Assert.True(first.cmbSelectExtension.DroppedDown)
             Assert.False(Settings.isProgramsFirstRun)
             CloseAll()
 
@@ -13,6 +14,7 @@ Public Class StartTests
             Assert.Equal("/videos/holiday.mov", main.txtSourceVideoPath.Text)
             Assert.Equal("/videos/holiday_Encoded", main.txtDestinationVideoPath.Text)
             Assert.Equal(".avi", main.cmbSelectExtension.SelectedItem)
+            Assert.False(main.cmbSelectExtension.DroppedDown)
         Finally
             CloseAll()
         End Try

@@ -41,6 +41,15 @@ Public Class WindowTests
             main.tsBtnCancelEncode.PerformClick()
             WaitForEncode(main)
 
+            main.tsMnuAllowEscapeKeyToClose.Checked = True
+            Dim openWhenAsked As Boolean
+            Answer("No", look:=Sub(question) openWhenAsked = main.Visible AndAlso Not main.IsDisposed)
+            CallProtected(main, "ProcessDialogKey", Keys.Escape)
+            Assert.Equal("  Close Program?", LastCaption)
+            Assert.True(openWhenAsked)
+            Assert.False(main.IsDisposed)
+            main.tsMnuAllowEscapeKeyToClose.Checked = False
+
             main.txtSourceVideoPath.Text = "/videos/holiday.mov"
             main.txtDestinationVideoPath.Text = "/videos/holiday_Encoded"
             CallProtected(main, "ProcessDialogKey", Keys.Escape)
