@@ -243,7 +243,7 @@ Partial Class frmAdvancedVideoOptions
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 14.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.CancelButton = Me.btnSaveSettings
+        Me.KeyPreview = True
         Me.ClientSize = New System.Drawing.Size(577, 116)
         Me.Controls.Add(Me.pnlAdvancedOptions)
         Me.Font = New System.Drawing.Font("Arial", 7.841584!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))

@@ -77,6 +77,13 @@ Public Class frmAdvancedVideoOptions
 
     End Sub
 
+    ''' <summary>Escape leaves without applying the settings, as the Save button's tooltip says.</summary>
+    Private Sub frmAdvancedVideoOptions_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
+        If e.KeyCode = Keys.Escape Then
+            Me.Close()
+        End If
+    End Sub
+
     ''' <summary>
     ''' Only B-frames and reference frames are read back from the main form. Deinterlace, aspect and
     ''' resolution start from their designer defaults.

@@ -288,6 +288,8 @@ Public Class frmMain
 
         Try
 
+            ' Releases the last encode's process and its streams before the next one.
+            If ffmpegProcess IsNot Nothing Then ffmpegProcess.Dispose()
             ffmpegProcess = New Process
 
             'Add an event for when the process is closed (either is ended before it's done, or when finished.
@@ -398,8 +400,8 @@ Public Class frmMain
                         timeLeftAverage = timeEndTime.TotalSeconds / tsPBEncode.Value
                         timeLeft = TimeSpan.FromSeconds(timeLeftAverage * (tsPBEncode.Maximum - tsPBEncode.Value))
 
-                        lblEncodeElapsedTime.Text = "Time: " & String.Format("{0:00}:{1:00}:{2:00}", timeEndTime.TotalHours, timeEndTime.Minutes, timeEndTime.Seconds)
-                        lblEncodeTimeRemaining.Text = "Time Left: " & String.Format("{0:00}:{1:00}:{2:00}", timeLeft.TotalHours, timeLeft.Minutes, timeLeft.Seconds)
+                        lblEncodeElapsedTime.Text = "Time: " & String.Format("{0:00}:{1:00}:{2:00}", Int(timeEndTime.TotalHours), timeEndTime.Minutes, timeEndTime.Seconds)
+                        lblEncodeTimeRemaining.Text = "Time Left: " & String.Format("{0:00}:{1:00}:{2:00}", Int(timeLeft.TotalHours), timeLeft.Minutes, timeLeft.Seconds)
 
                     End If
 
@@ -411,13 +413,15 @@ Public Class frmMain
             Loop Until st.EndOfStream = True
 
         Catch ex As Exception
+            ' A failed read counts as canceled. A finished encode keeps the reset from its Lsize
+            ' line, whether the Exited handler runs before or after the Finally below.
+            encodingWasCanceled = True
             Me.Invoke(Sub() MessageBox.Show(ex.Message, "  Encoding_Main", MessageBoxButtons.OK))
 
         Finally
             Me.Invoke(Sub()
                 tsBtnStartEncode.Enabled = True
                 tsBtnCancelEncode.Enabled = False
-                encodingWasCanceled = True
             End Sub)
 
         End Try
@@ -916,7 +920,7 @@ Public Class frmMain
                 If dialog.ShowDialog = Windows.Forms.DialogResult.OK Then
                     ' Keeps the name and swaps the folder: "C:\old\clip_Encoded" with "D:\out"
                     ' chosen gives "D:\out\clip_Encoded".
-                    encodeDestinationFilename = System.IO.Path.Combine(dialog.SelectedPath, System.IO.Path.GetFileNameWithoutExtension(txtDestinationVideoPath.Text))
+                    encodeDestinationFilename = System.IO.Path.Combine(dialog.SelectedPath, System.IO.Path.GetFileName(txtDestinationVideoPath.Text))
                     txtDestinationVideoPath.Text = encodeDestinationFilename
 
                 End If

@@ -31,6 +31,16 @@ Public Class MenuTests
             options.btnSaveSettings.PerformClick()
             Assert.Equal("", main.videoResolution)
             Assert.Equal("", main.videoAspectRatio)
+
+            ' Escape leaves the options without applying them.
+            main.tsMnuShowAdvancedVideoOptions.PerformClick()
+            options = Global.csEasyEncoder2011.My.MyProject.Forms.frmAdvancedVideoOptions
+            options.cmbMaximumBFrames.Text = "5"
+            ' As the message loop hands on a key: the dialog keys first, then the control.
+            Dim escape = Message.Create(options.cmbMaximumBFrames.Handle, &H100, New IntPtr(Keys.Escape), IntPtr.Zero)
+            If Not options.cmbMaximumBFrames.PreProcessMessage(escape) Then CallProtected(options.cmbMaximumBFrames, "WndProc", escape)
+            Assert.True(PumpUntil(Function() options.IsDisposed, 5))
+            Assert.Equal(" -bf 2", main.numberOfBFrames)
         Finally
             CloseAll()
         End Try
