@@ -258,11 +258,11 @@ Public Class frmAdvancedVideoOptions
         Else
             txtCustomVideoAspectRatio.Enabled = False
             ' light gray and disabled box to show as disabled
-            Dim arrVideoRes() As String
+            Dim arrAspectRatio() As String
             ' Only the part before the dash is kept: "4:3 - (1.33)" gives "4:3". Auto has no colon
             ' or dot, so saving later leaves the aspect switch empty.
-            arrVideoRes = Split(Me.cmbVideoAspectRatio.SelectedItem.ToString, "-")
-            txtCustomVideoAspectRatio.Text = Trim(arrVideoRes.GetValue(0)) 'Aspect Ratio
+            arrAspectRatio = Split(Me.cmbVideoAspectRatio.SelectedItem.ToString, "-")
+            txtCustomVideoAspectRatio.Text = Trim(arrAspectRatio.GetValue(0)) 'Aspect Ratio
 
         End If
     End Sub

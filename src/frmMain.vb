@@ -329,12 +329,12 @@ Public Class frmMain
                         ' Cancel is enabled only once the input's Duration line appears, that is after
                         ' the encoder has opened the source.
                         tsBtnCancelEncode.Enabled = True
-                        Dim begining As Integer = line.IndexOf(",")
+                        Dim lengthEnd As Integer = line.IndexOf(",")
                         Dim length As String
                         ' Offset 12 skips two leading spaces plus "Duration: ", so from "  Duration:
                         ' 01:02:03.45, start: 0.000" the slice up to the first comma is "01:02:03.45".
-                        length = line.Substring(12, begining - 12)
-                        Dim lengthHour, lengthMinute, lengthSecond As String
+                        length = line.Substring(12, lengthEnd - 12)
+                        Dim lengthHour, lengthMinute, lengthSecond As Integer
                         ' Fixed positions 0, 3 and 6 need zero-padded HH:MM:SS. For "01:02:03.45" this
                         ' gives 1 h, 2 min and 3 s, the fraction is dropped, and encodeDuration
                         ' becomes 3723.
@@ -353,22 +353,22 @@ Public Class frmMain
 
                     ElseIf line.Contains("time=") Then
 
-                        Dim timeString As Integer = line.IndexOf("time=")
-                        Dim bitRateString As Integer = line.IndexOf("bitrate=", timeString)
+                        Dim timeIndex As Integer = line.IndexOf("time=")
+                        Dim bitRateIndex As Integer = line.IndexOf("bitrate=", timeIndex)
 
                         ' The text between "time=" and "bitrate=" is either plain seconds, "time=12.50
                         ' bitrate=" giving 12.5, or the clock form "time=00:01:05.50 bitrate=" giving
                         ' 65.5. The Int32 conversion rounds half to even, giving 12 and 66. With no
                         ' later "bitrate=" the length goes negative, and the throw ends the read loop
                         ' through the Catch below.
-                        Dim timeText As String = Trim(line.Substring(timeString + 5, bitRateString - timeString - 5))
+                        Dim timeText As String = Trim(line.Substring(timeIndex + 5, bitRateIndex - timeIndex - 5))
                         encodeProgressValue = CType(If(timeText.Contains(":"), TimeSpan.Parse(timeText).TotalSeconds, Val(timeText)), Int32)
 
                         ' Computed from the unclamped value, so 60 of 120 s shows 50%, and a position
                         ' past the duration shows more than 100%.
                         lblEncodeProgress.Text = "Progress: " & CStr(Int(encodeProgressValue / encodeDuration * 100)) & "%"
 
-                        'This makes sure that that encodeProgressVal doesn't go past the Max, can sometimes throw a error. Prevents that...
+                        'This makes sure that that encodeProgressValue doesn't go past the Max, can sometimes throw a error. Prevents that...
                         If (encodeProgressValue > encodeDuration) Then
                             encodeProgressValue = encodeDuration
                         End If
@@ -885,7 +885,7 @@ Public Class frmMain
 
     End Sub
 
-    Private Sub cMnuNotify_Opening(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles cMnuDropDown.Opening
+    Private Sub cMnuDropDown_Opening(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles cMnuDropDown.Opening
 
     End Sub
 
@@ -929,11 +929,11 @@ Public Class frmMain
     End Sub
 
     Private Sub cMnuSelectFile_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cMnuSelectFile.Click
-        Dim sourceVideoOFD As New SaveFileDialog
+        Dim destinationVideoSFD As New SaveFileDialog
 
         Try
 
-            With sourceVideoOFD
+            With destinationVideoSFD
                 .Title = "Select the Path and Filename to save the encoded video too."
                 .Filter = "Supported Video Files (*.avi,*.flv,*.mp4,*.mpg,*.wmv)|*.avi;*.flv;*.mp4;*.wmv|All Files (*.*)|*.*"
                 ' The dialog appends no extension, and any typed one is stripped below, so
@@ -959,8 +959,8 @@ Public Class frmMain
 
         Finally
             'Use the selected path and filename without its extension.
-            If sourceVideoOFD.ShowDialog = Windows.Forms.DialogResult.OK Then
-                encodeDestinationFilename = System.IO.Path.Combine(System.IO.Path.GetDirectoryName(sourceVideoOFD.FileName), System.IO.Path.GetFileNameWithoutExtension(sourceVideoOFD.FileName))
+            If destinationVideoSFD.ShowDialog = Windows.Forms.DialogResult.OK Then
+                encodeDestinationFilename = System.IO.Path.Combine(System.IO.Path.GetDirectoryName(destinationVideoSFD.FileName), System.IO.Path.GetFileNameWithoutExtension(destinationVideoSFD.FileName))
                 txtDestinationVideoPath.Text = encodeDestinationFilename
 
             End If
